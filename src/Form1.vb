@@ -118,6 +118,7 @@ Partial Public Class Form1
         ' An empty Point means nothing was saved, so a window saved exactly at 0,0 is not
         ' restored.
         If My.Settings.formLocation <> New Point Then
+            Me.StartPosition = FormStartPosition.Manual 'else the window is centred again after Load
             Me.Location = My.Settings.formLocation
         End If
         If My.Settings.formSize <> New Size Then
@@ -178,6 +179,57 @@ Partial Public Class Form1
                 m_thread = New Threading.Thread(AddressOf imageGetting)
                 m_thread.Start()
             End If
+        End If
+    End Sub
+    ''' <summary>
+    ''' Runs on a thread: reads the picture site's page and downloads pictures not yet in noRepeat,
+    ''' into PictureBox1 when it is empty, then, with caching on, into PictureBox2 to PictureBox6.
+    ''' </summary>
+    Private Sub imageGetting()
+        Dim failure As Exception = Nothing
+        Try
+            Dim site As New Uri(My.Settings.imageSite)
+            Dim client As New Net.WebClient()
+            Dim links As New List(Of String)
+            For Each link As Match In Regex.Matches(client.DownloadString(site), "(?:href|src)\s*=\s*[""']?([^""'\s>]+\.(?:jpe?g|png|gif))(?=[""'\s>])", RegexOptions.IgnoreCase)
+                Dim address As String = New Uri(site, link.Groups(1).Value).AbsoluteUri
+                If Not links.Contains(address) Then links.Add(address)
+            Next
+            If links.Count = 0 Then Throw New Exception("No pictures found at " & site.AbsoluteUri)
+            Dim boxes() As PictureBox = {PictureBox1, PictureBox2, PictureBox3, PictureBox4, PictureBox5, PictureBox6}
+            Dim random As New Random()
+            For Each box As PictureBox In boxes
+                If box.Image Is Nothing Then
+                    Dim fresh As List(Of String) = links.FindAll(Function(l) Array.IndexOf(noRepeat, l) < 0)
+                    If fresh.Count = 0 Then 'all were shown: start over, keeping the pictures still in the boxes
+                        Array.Clear(noRepeat, 0, noRepeat.Length)
+                        For i As Integer = 0 To boxes.Length - 1
+                            If boxes(i).Image IsNot Nothing Then noRepeat(i) = boxes(i).Image.Tag
+                        Next
+                        fresh = links.FindAll(Function(l) Array.IndexOf(noRepeat, l) < 0)
+                        If fresh.Count = 0 Then fresh = links
+                    End If
+                    Dim address As String = fresh(random.Next(fresh.Count))
+                    noRepeat(Array.IndexOf(noRepeat, Nothing)) = address
+                    Dim picture As Image = Image.FromStream(New IO.MemoryStream(client.DownloadData(address)))
+                    picture.Tag = address
+                    box.Image = picture
+                    If box Is PictureBox1 Then ShowLabel(True)
+                    If My.Settings.cacheCheck = False Then Exit For
+                End If
+            Next
+        Catch ex As Threading.ThreadAbortException 'stopped by Form1
+        Catch ex As Exception
+            failure = ex 'reported after End Try, where a Thread.Abort that a download wrapped still ends the thread
+        End Try
+        If failure IsNot Nothing Then
+            Me.Invoke(New MethodInvoker(Sub()
+                                            Timer1.Enabled = False 'no retries until Next is clicked again
+                                            Timer2.Enabled = False
+                                            Label1.Visible = False
+                                            nextButton.Enabled = True
+                                        End Sub))
+            MessageBox.Show(failure.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
 End Class
