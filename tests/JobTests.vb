@@ -66,6 +66,10 @@ Public Class JobTests
         main.Close()
         Assert.Equal(New Point(60, 50), settings.formLocation)
         Assert.Equal(New Size(700, 600), settings.formSize)
+        settings.Save() 'as My.Application does on exit
+        settings.Reload()
+        Assert.Equal(New Point(60, 50), settings.formLocation)
+        Assert.Equal("http://localhost:8000/", settings.imageSite) 'kept at its default, it survives too
 
         settings.formState = FormWindowState.Maximized
         main = Start() 'Mono reads WindowState back as Normal: the bounds tell that the window manager maximized it
