@@ -167,12 +167,15 @@ Public Class JobTests
     Public Sub SettingsKeepsCachingOnOkAndDropsItOnCancel()
         Dim main As Form1 = Start()
         For Each answer As String In {"Cancel", "OK"}
+            Dim shown As Boolean = False
             OnNextForm(Sub(dialog)
                            Dim form As WindowsApplication1.settings = dialog
+                           shown = form.cacheCheckBox.Checked
                            form.cacheCheckBox.Checked = False
                            CType(If(answer = "OK", form.AcceptButton, form.CancelButton), Button).PerformClick()
                        End Sub)
             main.settingsButton.PerformClick()
+            Assert.True(shown) 'the setting, also after a Cancel
             Assert.Equal(answer = "Cancel", settings.cacheCheck)
         Next
     End Sub
