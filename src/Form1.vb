@@ -11,6 +11,7 @@ Partial Public Class Form1
                 nextButton.Enabled = False
                 saveButton.Enabled = False
                 Dim t As New Threading.Thread(AddressOf imageGetting)
+                t.IsBackground = True 'as m_thread: it does not keep the process running after the form closes
                 t.Start()
             ElseIf PictureBox2.Image IsNot Nothing Then 'if there is a picture to advance to
 1:              nextButton.Enabled = False
@@ -68,10 +69,11 @@ Partial Public Class Form1
         End Try
     End Sub
     Private Sub ShowLabel(ByVal something As Boolean)
+        Dim worker As Boolean = Me.InvokeRequired
         Try
             ' Controls may only be changed on the UI thread. Invoke runs ShowLabel there and
             ' ignores the Boolean.
-            If Me.InvokeRequired Then 'for other thread
+            If worker Then 'for other thread
                 Dim d As New ShowLabelDelegate(AddressOf ShowLabel)
                 Me.Invoke(d, New Object() {something})
             Else
@@ -81,8 +83,9 @@ Partial Public Class Form1
                 nextButton.Focus()
             End If
         Catch ex As Exception
+            If worker Then Return 'Invoke failed, as when the form was closed meanwhile: no control may be touched from here
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            ' After a failure, loading the next picture is tried.
+            ' After a failure on the UI thread, loading the next picture is tried.
             Button1_Click(Nothing, Nothing)
         End Try
     End Sub
@@ -223,12 +226,16 @@ Partial Public Class Form1
             failure = ex 'reported after End Try, where a Thread.Abort that a download wrapped still ends the thread
         End Try
         If failure IsNot Nothing Then
-            Me.Invoke(New MethodInvoker(Sub()
-                                            Timer1.Enabled = False 'no retries until Next is clicked again
-                                            Timer2.Enabled = False
-                                            Label1.Visible = False
-                                            nextButton.Enabled = True
-                                        End Sub))
+            Try
+                Me.Invoke(New MethodInvoker(Sub()
+                                                Timer1.Enabled = False 'no retries until Next is clicked again
+                                                Timer2.Enabled = False
+                                                Label1.Visible = False
+                                                nextButton.Enabled = True
+                                            End Sub))
+            Catch ex As Exception 'the form was closed meanwhile: there is no one left to tell
+                Return
+            End Try
             MessageBox.Show(failure.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub

@@ -85,6 +85,23 @@ Public Class JobTests
         Assert.True(WaitFor(Function() main.PictureBox1.Image IsNot Nothing AndAlso Not main.Label1.Visible))
         Assert.True(main.nextButton.Enabled AndAlso main.saveButton.Enabled)
         Assert.Null(main.PictureBox2.Image)
+
+        Dim site As New Net.HttpListener() 'a site that answers only once the window is closed
+        site.Prefixes.Add("http://localhost:8001/")
+        site.Start()
+        settings.imageSite = "http://localhost:8001/"
+        For Each answer As String In {"<img src=""http://localhost:8000/1.png"">", "no pictures"} 'a load that ends well, then one that fails
+            main = Start()
+            main.nextButton.PerformClick()
+            main.Close()
+            Dim page() As Byte = Text.Encoding.ASCII.GetBytes(answer)
+            With site.GetContext().Response
+                .OutputStream.Write(page, 0, page.Length)
+                .Close()
+            End With
+            Assert.False(WaitFor(Function() Application.OpenForms.Count > 0, 2)) 'the load ends quietly: no error box, no new load
+        Next
+        site.Stop()
     End Sub
 
     <Fact>
