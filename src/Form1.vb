@@ -2,7 +2,7 @@ Partial Public Class Form1
     Private noRepeat(100000) As String 'used to save repeates of images
     Private m_thread As Threading.Thread
     Private Delegate Sub ShowLabelDelegate(ByVal something As Boolean)
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextButton.Click 'loades next picture or first picture
+    Private Sub nextButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextButton.Click 'loades next picture or first picture
         Try
             Timer1.Enabled = True
             If My.Settings.cacheCheck = False Then 'if caching is disabled
@@ -49,7 +49,7 @@ Partial Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 'exits program
         Me.Close()
     End Sub
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveButton.Click
+    Private Sub saveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveButton.Click
         Try
             Dim outPicture As Bitmap = PictureBox1.Image
             Dim save As New SaveFileDialog() 'save dialog settings
@@ -86,7 +86,7 @@ Partial Public Class Form1
             If worker Then Return 'Invoke failed, as when the form was closed meanwhile: no control may be touched from here
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' After a failure on the UI thread, loading the next picture is tried.
-            Button1_Click(Nothing, Nothing)
+            nextButton_Click(Nothing, Nothing)
         End Try
     End Sub
     Private Sub PictureBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.DoubleClick 'show image in bigger form
@@ -97,7 +97,7 @@ Partial Public Class Form1
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Button1_Click(Nothing, Nothing)
+            nextButton_Click(Nothing, Nothing)
         End Try
     End Sub
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing 'kill all threads and save settings
@@ -135,13 +135,13 @@ Partial Public Class Form1
         ' As a background thread, it does not keep the process running after the form closes.
         m_thread.IsBackground = True
     End Sub
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aboutButton.Click
+    Private Sub aboutButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aboutButton.Click
         AboutBox1.ShowDialog()
     End Sub
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles settingsButton.Click
+    Private Sub settingsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles settingsButton.Click
         settings.ShowDialog()
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles createButton.Click
+    Private Sub createButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles createButton.Click
         makeMot.ShowDialog()
     End Sub
     ''' <summary>
@@ -167,7 +167,7 @@ Partial Public Class Form1
             m_thread.Abort() 'abort previous thread if still waiting
         End While
         If PictureBox1.Image Is Nothing Then 'set first image
-            Button1_Click(Nothing, Nothing)
+            nextButton_Click(Nothing, Nothing)
         ElseIf PictureBox2.Image Is Nothing Then
             nextButton.Enabled = True
             PictureBox2.Image = PictureBox3.Image
