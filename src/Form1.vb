@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Private noRepeat(100000) As String 'used to save repeates of images
     Private m_thread As Threading.Thread
-    Private Delegate Sub ShowLabelDelegate(ByVal something As Boolean)
+    Private Delegate Sub HideLabelDelegate(ByVal something As Boolean)
     Private Sub nextButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nextButton.Click 'loades next picture or first picture
         Try
             Timer1.Enabled = True
@@ -68,13 +68,13 @@ Partial Public Class Form1
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
-    Private Sub ShowLabel(ByVal something As Boolean)
+    Private Sub HideLabel(ByVal something As Boolean)
         Dim worker As Boolean = Me.InvokeRequired
         Try
-            ' Controls may only be changed on the UI thread. Invoke runs ShowLabel there and
+            ' Controls may only be changed on the UI thread. Invoke runs HideLabel there and
             ' ignores the Boolean.
             If worker Then 'for other thread
-                Dim d As New ShowLabelDelegate(AddressOf ShowLabel)
+                Dim d As New HideLabelDelegate(AddressOf HideLabel)
                 Me.Invoke(d, New Object() {something})
             Else
                 Label1.Visible = False
@@ -217,7 +217,7 @@ Partial Public Class Form1
                     Dim picture As Image = Image.FromStream(New IO.MemoryStream(client.DownloadData(address)))
                     picture.Tag = address
                     box.Image = picture
-                    If box Is PictureBox1 Then ShowLabel(True)
+                    If box Is PictureBox1 Then HideLabel(True)
                     If My.Settings.cacheCheck = False Then Exit For
                 End If
             Next
