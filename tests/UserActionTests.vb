@@ -1,5 +1,5 @@
-'The jobs, each through Form1 as My.Application opens it, with the stand-in site of stubs/site.
-Public Class JobTests
+'What a user does, each through Form1 as My.Application opens it, with the stand-in site of stubs/site.
+Public Class UserActionTests
     Implements IDisposable
 
     Private ReadOnly settings As WindowsApplication1.My.MySettings = WindowsApplication1.My.MySettings.Default
